@@ -491,9 +491,9 @@ Partial Class frmtictactoe
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.SystemColors.ControlText
         Me.ClientSize = New System.Drawing.Size(502, 306)
+        Me.Controls.Add(Me.display)
         Me.Controls.Add(Me.weak)
         Me.Controls.Add(Me.twoplay)
-        Me.Controls.Add(Me.display)
         Me.Controls.Add(Me.option2)
         Me.Controls.Add(Me.option1)
         Me.Controls.Add(Me.lbloscore)
