@@ -1,13 +1,5 @@
-Imports Tic_Tac_Toe
-
 ''' <summary>The jobs of the Visual Basic Tic Tac Toe, through frmtictactoe as the program opens it.</summary>
 Public Class GameTests
-    Private Shared Function Open() As frmtictactoe
-        Dim f As New frmtictactoe()
-        f.Show()
-        Return f
-    End Function
-
     <Fact>
     Public Sub WindowOpensOnAnEmptyBoard()
         Using f = Open()

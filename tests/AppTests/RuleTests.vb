@@ -1,14 +1,5 @@
-Imports Tic_Tac_Toe
-
 ''' <summary>The rules that the jobs rest on: win(), draw(), reset() and the computer's order of moves.</summary>
 Public Class RuleTests
-    Private Shared Function Open(side As String) As frmtictactoe
-        Dim f As New frmtictactoe()
-        f.Show()
-        ClickOn(f, side)
-        Return f
-    End Function
-
     <Fact>
     Public Sub WinCreditsTheSideThatHoldsTheLine()
         Using f = Open("option2")

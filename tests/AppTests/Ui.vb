@@ -3,6 +3,14 @@
 ''' is answered by the test once it opens.
 ''' </summary>
 Module Ui
+    ''' <summary>Opens the game window as the program does, with a side chosen when one is named.</summary>
+    Function Open(Optional side As String = Nothing) As Tic_Tac_Toe.frmtictactoe
+        Dim f As New Tic_Tac_Toe.frmtictactoe()
+        f.Show()
+        If side IsNot Nothing Then ClickOn(f, side)
+        Return f
+    End Function
+
     Sub ClickOn(f As Form, name As String)
         GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.Controls(name), {EventArgs.Empty})
     End Sub
