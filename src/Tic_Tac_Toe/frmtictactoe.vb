@@ -129,9 +129,9 @@ Public Class frmtictactoe
         Else : AIImpossible()
         End If
         ' Runs after the computer's reply, so both checks see the human's move and the computer's
-        ' together. draw() comes before win(), and each calls reset() when it ends the game.
-        draw()
+        ' together. win() comes before draw(), and each calls reset() when it ends the game.
         win()
+        draw()
     End Sub
 
     ''' <summary>
@@ -236,8 +236,8 @@ Public Class frmtictactoe
             AIweak()
         Else : AIImpossible()
         End If
-        draw()
         win()
+        draw()
     End Sub
 
     ''' <summary>
@@ -278,8 +278,8 @@ Public Class frmtictactoe
             AIweak()
         Else : AIImpossible()
         End If
-        draw()
         win()
+        draw()
     End Sub
 
     ''' <summary>
@@ -320,8 +320,8 @@ Public Class frmtictactoe
             AIweak()
         Else : AIImpossible()
         End If
-        draw()
         win()
+        draw()
     End Sub
 
     ''' <summary>
@@ -362,8 +362,8 @@ Public Class frmtictactoe
             AIweak()
         Else : AIImpossible()
         End If
-        draw()
         win()
+        draw()
     End Sub
 
     ''' <summary>
@@ -404,8 +404,8 @@ Public Class frmtictactoe
             AIweak()
         Else : AIImpossible()
         End If
-        draw()
         win()
+        draw()
     End Sub
 
     ''' <summary>
@@ -446,8 +446,8 @@ Public Class frmtictactoe
             AIweak()
         Else : AIImpossible()
         End If
-        draw()
         win()
+        draw()
     End Sub
 
     ''' <summary>
@@ -488,8 +488,8 @@ Public Class frmtictactoe
             AIweak()
         Else : AIImpossible()
         End If
-        draw()
         win()
+        draw()
     End Sub
 
     ''' <summary>
@@ -530,8 +530,8 @@ Public Class frmtictactoe
             AIweak()
         Else : AIImpossible()
         End If
-        draw()
         win()
+        draw()
     End Sub
 
     ''' <summary>

@@ -29,6 +29,19 @@ Public Class RuleTests
     End Sub
 
     <Fact>
+    Public Sub ALineOnTheLastCellIsAWinNotADraw()
+        Using f = Open()
+            ClickOn(f, "twoplay")
+            ClickOn(f, "option1")
+            For Each cell In {7, 4, 6, 5, 1, 8, 3, 9, 2}
+                ClickOn(f, "bb" & cell)
+            Next
+            Assert.Equal("X Wins!", f.Controls("display").Text)
+            Assert.Equal("1/0", f.Controls("lblxscore").Text & "/" & f.Controls("lbloscore").Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ResetClearsTheBoardAndKeepsScoresAndSide()
         Using f = Open("option1")
             Place(f, "x", 1, 5)
