@@ -926,8 +926,11 @@ internal sealed class _SmallBasicProgram
 			parse_digit();
 			if (Primitive.ConvertToBoolean(parse_berror == "False")) {
 				iy = Text.GetIndexOf("1234", parse_c);
-				// gamerecord_move stores the parsed move under the next record index.
-				gamerecord_move();
+				// gamerecord_move stores the parsed move under the next record index, if it lies on
+				// the board.
+				if (Primitive.ConvertToBoolean(Primitive.op_And(Primitive.op_And(ix >= 1, ix <= board_iro), Primitive.op_And(iy >= 1, iy <= board_iro)))) {
+					gamerecord_move();
+				}
 			}
 		}
 	}

@@ -1635,7 +1635,7 @@ Public Class frmtictactoe
 
         ElseIf num < 30 And bb3.Visible = True Then
             ' In this half the random branches take the first free cell in the order 3, 9, 8, 6,
-            ' 7, 5, 4, 1. They are interleaved with the row 1, column 1 and column 2 X win checks
+            ' 7, 5, 4, 1, 2. They are interleaved with the row 1, column 1 and column 2 X win checks
             ' in the same way as the O half.
             x3.Visible = True
             o3.Visible = False
@@ -1726,10 +1726,10 @@ Public Class frmtictactoe
             bb2.Visible = False
             display.Text = ""
 
-        ElseIf num < 30 And bb1.Visible = True Then
-            x1.Visible = True
-            o1.Visible = False
-            bb1.Visible = False
+        ElseIf num < 30 And bb2.Visible = True Then
+            x2.Visible = True
+            o2.Visible = False
+            bb2.Visible = False
 
             '---Check Column 3
         ElseIf x3.Visible = True And x6.Visible = True And bb9.Visible = True Then
