@@ -15,9 +15,9 @@ Public Class frmtictactoe
         Dim stResponse As Integer
         stResponse = MsgBox("Are you sure you want to start a new game? The present game will be lost and scores will be reset to 0!", MsgBoxStyle.YesNo, "New Game?")
 
-        ' MsgBox returns a MsgBoxResult, and 6 is MsgBoxResult.Yes. Any other answer, including
-        ' closing the box, leaves the game and the scores as they are.
-        If stResponse = 6 Then
+        ' Any answer other than Yes, including closing the box, leaves
+        ' the game and the scores as they are.
+        If stResponse = MsgBoxResult.Yes Then
             ' The blank boxes sit above the mark boxes in the z-order and cover them. A hidden
             ' blank cannot be clicked. Showing all nine therefore makes every cell both playable
             ' and empty-looking.
@@ -141,8 +141,8 @@ Public Class frmtictactoe
     Private Sub cmdresetscore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdresetscore.Click
         Dim stResponse As Integer
         stResponse = MsgBox("Are you sure you want to reset scores to 0?", MsgBoxStyle.YesNo, "Reset Scores?")
-        ' 6 is MsgBoxResult.Yes; answering No leaves the scores unchanged.
-        If stResponse = 6 Then
+        ' Answering No leaves the scores unchanged.
+        If stResponse = MsgBoxResult.Yes Then
             lblxscore.Text = "0"
             lbloscore.Text = "0"
         End If
